@@ -1,0 +1,5 @@
+Module Program
+   Public Sub Main()
+      Application.Run(New MainForm())
+   End Sub
+End Module
