@@ -257,10 +257,10 @@ Public Class MainForm
          w = lstGcode.Items(i).ToString
          lstGcode.Items.RemoveAt(i)
          lstGcode.Items.Insert((i - 1), w)
+         lstGcode.SetItemChecked((i - 1), b)
          ' Setting SelectedIndex raises LstGcodeSelectedIndexChanged, which updates the up/down
          ' buttons and the size labels.
          lstGcode.SelectedIndex = i-1
-         lstGcode.SetItemChecked((i - 1), b)
          If (i - 1) < 1 Then
             btnUp.Enabled = False
          End If
@@ -279,8 +279,8 @@ Public Class MainForm
          w = lstGcode.Items(i).ToString
          lstGcode.Items.RemoveAt(i)
          lstGcode.Items.Insert((i + 1), w)
-         lstGcode.SelectedIndex = i+1
          lstGcode.SetItemChecked((i + 1), b)
+         lstGcode.SelectedIndex = i+1
          If (i + 1) > (lstGcode.Items.Count - 1) Then
             btnDown.Enabled = False
          End If
