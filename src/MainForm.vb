@@ -37,7 +37,7 @@ Public Class MainForm
       Dim rx As Regex = New Regex("F[\ \t]*([\-0-9\.]+)", RegexOptions.IgnoreCase)
       Dim found As Match = rx.Match(gcodesrc)
       If found.Success = True Then
-         Return Convert.ToDouble(found.Value.Replace("F", ""))
+         Return Convert.ToDouble(found.Groups(1).Value)
       End If
       Return 0
    End Function
@@ -53,9 +53,8 @@ Public Class MainForm
       If rx.Match(gcodesrc).Success = True Then
          matchList = rx.Matches(gcodesrc)
          For Each found As Match In matchList
-            ' found.Value includes the letter and any spaces or tabs, so "X 12.5" gives 12.5
-            ' once the X is removed.
-            tmpAxis = Convert.ToDouble(found.Value.Replace("X", "").Trim())
+            ' The first group holds the number alone, so "X 12.5" and "x12.5" both give 12.5.
+            tmpAxis = Convert.ToDouble(found.Groups(1).Value)
             If returnvalue.xmax < tmpAxis Then returnvalue.xmax = tmpAxis
             If returnvalue.xmin > tmpAxis Then returnvalue.xmin = tmpAxis
          Next
@@ -64,7 +63,7 @@ Public Class MainForm
       If rx.Match(gcodesrc).Success = True Then
          matchList = rx.Matches(gcodesrc)
          For Each found As Match In matchList
-            tmpAxis = Convert.ToDouble(found.Value.Replace("Y", "").Trim())
+            tmpAxis = Convert.ToDouble(found.Groups(1).Value)
             If returnvalue.ymax < tmpAxis Then returnvalue.ymax = tmpAxis
             If returnvalue.ymin > tmpAxis Then returnvalue.ymin = tmpAxis
          Next
@@ -126,16 +125,16 @@ Public Class MainForm
       For Each gc As String In gcodesrc.Split(New String() {(Chr(13) & Chr(10))}, StringSplitOptions.None)
          tmpline = gc
          matchmoveX = rxX.Matches(gc)
-         For Each found As Match In matchmoveX
-            tmpAxis = Convert.ToDouble(found.Value.Replace("X", "").Trim())
-            ' Replace changes every occurrence of the matched text on the line. X10 with xx = 5
-            ' becomes X15.0000.
-            tmpline = tmpline.Replace(found.Value, "X" & (tmpAxis + xx).ToString("0.0000"))
+         ' Words are rewritten from the last to the first at their own index, so X1 leaves
+         ' X10 alone, and X10 with xx = 5 becomes X15.0000.
+         For Each found As Match In matchmoveX.Cast(Of Match)().Reverse()
+            tmpAxis = Convert.ToDouble(found.Groups(1).Value)
+            tmpline = tmpline.Remove(found.Index, found.Length).Insert(found.Index, "X" & (tmpAxis + xx).ToString("0.0000"))
          Next
-         matchmoveY = rxY.Matches(gc)
-         For Each found As Match In matchmoveY
-            tmpAxis = Convert.ToDouble(found.Value.Replace("Y", "").Trim())
-            tmpline = tmpline.Replace(found.Value, "Y" & (tmpAxis + yy).ToString("0.0000"))
+         matchmoveY = rxY.Matches(tmpline)
+         For Each found As Match In matchmoveY.Cast(Of Match)().Reverse()
+            tmpAxis = Convert.ToDouble(found.Groups(1).Value)
+            tmpline = tmpline.Remove(found.Index, found.Length).Insert(found.Index, "Y" & (tmpAxis + yy).ToString("0.0000"))
          Next
          sb.Append(tmpline & (Chr(13) & Chr(10)))
       Next
@@ -157,17 +156,18 @@ Public Class MainForm
       For Each gc As String In gcodesrc.Split(New String() {(Chr(13) & Chr(10))}, StringSplitOptions.None)
          tmpline = gc
          matchmoveX = rxX.Matches(gc)
-         For Each found As Match In matchmoveX
-            tmpAxis = Convert.ToDouble(found.Value.Replace("X", "").Trim())
+         For Each found As Match In matchmoveX.Cast(Of Match)().Reverse()
+            tmpAxis = Convert.ToDouble(found.Groups(1).Value)
             ' Rewritten X words get the placeholder WWW rather than Y, so the Y pass below
             ' cannot match them again. With yy = 10, "X2 Y3" becomes "WWW8.0000 Y3", then
-            ' "WWW8.0000 X3.0000", then "Y8.0000 X3.0000".
-            tmpline = tmpline.Replace(found.Value, "WWW" & (yy - tmpAxis).ToString("0.0000"))
+            ' "WWW8.0000 X3.0000", then "Y8.0000 X3.0000". As in moveGCode, each word is
+            ' rewritten at its own index, last first.
+            tmpline = tmpline.Remove(found.Index, found.Length).Insert(found.Index, "WWW" & (yy - tmpAxis).ToString("0.0000"))
          Next
-         matchmoveY = rxY.Matches(gc)
-         For Each found As Match In matchmoveY
-            tmpAxis = Convert.ToDouble(found.Value.Replace("Y", "").Trim())
-            tmpline = tmpline.Replace(found.Value, "X" & tmpAxis.ToString("0.0000"))
+         matchmoveY = rxY.Matches(tmpline)
+         For Each found As Match In matchmoveY.Cast(Of Match)().Reverse()
+            tmpAxis = Convert.ToDouble(found.Groups(1).Value)
+            tmpline = tmpline.Remove(found.Index, found.Length).Insert(found.Index, "X" & tmpAxis.ToString("0.0000"))
          Next
          sb.Append(tmpline.Replace("WWW", "Y") & (Chr(13) & Chr(10)))
       Next
@@ -294,10 +294,12 @@ Public Class MainForm
       Dim newFeed As Double = Convert.ToDouble(txFeed.Text)
       Dim rx As Regex = New Regex("F[\ \t]*([\-0-9\.]+)", RegexOptions.IgnoreCase)
       Dim found As Match = rx.Match(gcodesrc)
-      ' Only text identical to the first F word is rewritten. If F1500 comes first and the new
-      ' feed is 800, every F1500 becomes F800.0000 while F300 stays. The file is always
+      ' A file with no F word is left as it is.
+      If found.Success = False Then Exit Sub
+      ' Only F words identical to the first one are rewritten. If F1500 comes first and the new
+      ' feed is 800, every F1500 becomes F800.0000 while F300 and F15000 stay. The file is
       ' overwritten in place.
-      writeGCode(filename, gcodesrc.Replace(found.Value, "F" & newFeed.ToString("0.0000")))
+      writeGCode(filename, New Regex(Regex.Escape(found.Value) & "(?![0-9\.])").Replace(gcodesrc, "F" & newFeed.ToString("0.0000")))
    End Sub
 
    Public Sub LstGcodeSelectedIndexChanged(sender As Object, e As EventArgs)
@@ -337,8 +339,9 @@ Public Class MainForm
       Dim sz As gcSize
       Dim total_sz As gcSize = New gcSize(1000,0,1000,0)
       ' The first pass finds the combined extents of all checked files, so every file turns
-      ' with the same yy and keeps its place relative to the others. Files spanning y 0 to 40
-      ' give yy = 40, and point (10, 5) becomes (5, 30).
+      ' with the same yy and keeps its place relative to the others. yy = xmin + xmax, so the
+      ' x range becomes the same y range: files spanning x 0 to 40 give yy = 40, and point
+      ' (10, 5) becomes (5, 30).
       For i = 0 To lstHidden.Items.Count - 1
          If lstGcode.GetItemChecked(i) = True Then
             gcodesrc = readGCode(lstHidden.Items(i).ToString)
@@ -352,7 +355,7 @@ Public Class MainForm
       For i = 0 To lstHidden.Items.Count - 1
          If lstGcode.GetItemChecked(i) = True Then
             filename = lstHidden.Items(i).ToString
-            gcodesrc = rotateGCode(readGCode(filename), total_sz.ymax - total_sz.ymin)
+            gcodesrc = rotateGCode(readGCode(filename), total_sz.xmin + total_sz.xmax)
             If rdRPrefix.Checked = True Then
                filename = filename.Replace(System.IO.Path.GetFileName(filename), txRPrefix.Text & System.IO.Path.GetFileName(filename))
                lstHidden.Items.Add(filename)
@@ -381,7 +384,7 @@ Public Class MainForm
       saveFileDialog.Title = "Save jointed G-Code File"
       saveFileDialog.Filter = "GCode Files (*.gcode, *.cnc, *.ncd)|*.gcode;*.cnc;*.ncd|All Files (*.*)|*.*"
       saveFileDialog.FilterIndex = 1
-      saveFileDialog.ShowDialog()
+      If saveFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
       filename = saveFileDialog.FileName
       If filename <> "" Then
          writeGCode(filename, outputsrc)

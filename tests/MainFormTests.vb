@@ -114,23 +114,34 @@ Public Class MainFormTests
    Public Sub SelectionShowsCombinedExtentsAndLastFeedOfCheckedFiles()
       Drop(GcodeFile("a.nc", "G0 X10 Y5 F300" & vbCrLf),
            GcodeFile("b.nc", "G1 X100 Y100 F9" & vbCrLf),
-           GcodeFile("c.nc", "G1 X-2 Y20 F 1500" & vbCrLf))
+           GcodeFile("c.nc", "G1 X-2 Y20 F 1500" & vbCrLf),
+           GcodeFile("d.nc", "g1 x12 y8 f250" & vbCrLf))
       Names.SetItemChecked(0, True)
       Names.SetItemChecked(2, True)
       Names.SelectedIndex = 1
       Assert.Equal("(-2.0000,5.0000)-(10.0000,20.0000)", Ctl(Of Label)("lblPos").Text)
       Assert.Equal("12.0000 mm x 15.0000 mm", Ctl(Of Label)("lblSize").Text)
       Assert.Equal("1500", Ctl(Of TextBox)("txFeed").Text)
+      ' Lowercase words count as well.
+      Names.SetItemChecked(3, True)
+      Names.SelectedIndex = 0
+      Assert.Equal("(-2.0000,5.0000)-(12.0000,20.0000)", Ctl(Of Label)("lblPos").Text)
+      Assert.Equal("250", Ctl(Of TextBox)("txFeed").Text)
    End Sub
 
    <Fact>
    Public Sub FeedUpdateRewritesEveryCopyOfTheFirstFeed()
-      Dim a As String = GcodeFile("a.nc", "G1 X5 F1500" & vbCrLf & "G1 X6 F300" & vbCrLf & "G1 X7 F1500" & vbCrLf)
-      Drop(a)
+      Dim a As String = GcodeFile("a.nc", "G1 X5 F1500" & vbCrLf & "G1 X6 F15000" & vbCrLf & "G1 X7 F1500" & vbCrLf)
+      Dim b As String = GcodeFile("b.nc", "G0 X1 Y1" & vbCrLf)
+      Drop(a, b)
       Names.SelectedIndex = 0
       Ctl(Of TextBox)("txFeed").Text = "800"
       Click("btnFeed")
-      Assert.Equal("G1 X5 F800.0000" & vbCrLf & "G1 X6 F300" & vbCrLf & "G1 X7 F800.0000" & vbCrLf, File.ReadAllText(a))
+      Assert.Equal("G1 X5 F800.0000" & vbCrLf & "G1 X6 F15000" & vbCrLf & "G1 X7 F800.0000" & vbCrLf, File.ReadAllText(a))
+      ' A file with no F word is left as it is.
+      Names.SelectedIndex = 1
+      Click("btnFeed")
+      Assert.Equal("G0 X1 Y1" & vbCrLf, File.ReadAllText(b))
    End Sub
 
    <Fact>
@@ -148,22 +159,29 @@ Public Class MainFormTests
       Click("btnMove")
       Assert.StartsWith("G0 X6.0000 Y0.5000" & vbCrLf, File.ReadAllText(a))
       Assert.Equal(2, Names.Items.Count)
+      ' Each word moves once, also in a file whose lines end in LF alone.
+      Dim b As String = GcodeFile("b.nc", "g0 x1 y1" & vbLf & "g1 x10 y10" & vbLf)
+      Drop(b)
+      Names.SetItemChecked(0, False)
+      Names.SetItemChecked(2, True)
+      Click("btnMove")
+      Assert.Equal("g0 X6.0000 Y-0.5000" & vbLf & "g1 X15.0000 Y8.5000" & vbLf & vbCrLf, File.ReadAllText(b))
    End Sub
 
    <Fact>
    Public Sub RotateTurnsEveryCheckedFileWithTheCombinedExtents()
       Dim a As String = GcodeFile("a.nc", "G0 X0 Y0" & vbCrLf & "G1 X10 Y5" & vbCrLf)
-      Dim b As String = GcodeFile("b.nc", "G1 X20 Y40" & vbCrLf)
+      Dim b As String = GcodeFile("b.nc", "G1 X40 Y20" & vbCrLf)
       Drop(a, b)
       Names.SetItemChecked(0, True)
       Names.SetItemChecked(1, True)
       Click("btnRotate")
       Assert.Equal("G0 Y40.0000 X0.0000" & vbCrLf & "G1 Y30.0000 X5.0000" & vbCrLf & vbCrLf, File.ReadAllText(Path.Combine(dir, "R_a.nc")))
-      Assert.Equal("G1 Y20.0000 X40.0000" & vbCrLf & vbCrLf, File.ReadAllText(Path.Combine(dir, "R_b.nc")))
+      Assert.Equal("G1 Y0.0000 X20.0000" & vbCrLf & vbCrLf, File.ReadAllText(Path.Combine(dir, "R_b.nc")))
       Assert.Equal(New String() {"a.nc", "b.nc", "R_a.nc", "R_b.nc"}, ListedNames())
       Ctl(Of RadioButton)("rdROverwrite").Checked = True
       Click("btnRotate")
-      Assert.StartsWith("G1 Y20.0000 X40.0000" & vbCrLf, File.ReadAllText(b))
+      Assert.StartsWith("G1 Y0.0000 X20.0000" & vbCrLf, File.ReadAllText(b))
    End Sub
 
    <Fact>
@@ -172,6 +190,23 @@ Public Class MainFormTests
          "G21" & vbCrLf & "G0 X0 Y0" & vbCrLf & "M05" & vbCrLf,
          "G21" & vbCrLf & "G 2 X5 Y5" & vbCrLf & "M3 S100" & vbCrLf & "G4 P1" & vbCrLf & "M05" & vbCrLf}
       Assert.Equal("G21" & vbCrLf & "G0 X0 Y0" & vbCrLf & vbCrLf & "G 2 X5 Y5" & vbCrLf & "M05" & vbCrLf, form.joinGCode(sources))
+      ' Cancelling the save dialog writes nothing, not even to the name saved last time.
+      Dim saved As String = GcodeFile("saved.nc", "G0 X9 Y9" & vbCrLf)
+      Drop(GcodeFile("a.nc", sources(1)))
+      Names.SetItemChecked(0, True)
+      Dim dialog As SaveFileDialog = CType(GetType(gcode_tools.MainForm).GetField("saveFileDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form), SaveFileDialog)
+      dialog.FileName = saved
+      Using closer As New Timer With {.Interval = 500}
+         AddHandler closer.Tick, Sub()
+                                    For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       If open IsNot form Then open.Close()
+                                    Next
+                                 End Sub
+         closer.Start()
+         Click("btnJoin")
+      End Using
+      Assert.Equal("G0 X9 Y9" & vbCrLf, File.ReadAllText(saved))
+      Assert.Equal(New String() {"a.nc"}, ListedNames())
    End Sub
 
    <Fact>
