@@ -320,12 +320,14 @@ Public Class MainForm
             Dim filename As String = lstHidden.Items(i).ToString
             Dim outputsrc As String = moveGCode(readGCode(filename), Convert.ToDouble(txMoveX.Text), Convert.ToDouble(txMoveY.Text))
             ' With a prefix the result goes to a new file beside the source, so part.nc with M_
-            ' becomes M_part.nc. That file is added unchecked to both lists. Otherwise the
-            ' source file is overwritten.
+            ' becomes M_part.nc. That file is added unchecked to both lists, unless it is listed
+            ' already. Otherwise the source file is overwritten.
             If rdPrefix.Checked = True Then
                filename = filename.Replace(System.IO.Path.GetFileName(filename), txPrefix.Text & System.IO.Path.GetFileName(filename))
-               lstHidden.Items.Add(filename)
-               lstGcode.Items.Add(System.IO.Path.GetFileName(filename))
+               If lstHidden.Items.Contains(filename) = False Then
+                  lstHidden.Items.Add(filename)
+                  lstGcode.Items.Add(System.IO.Path.GetFileName(filename))
+               End If
             End If
             writeGCode(filename, outputsrc)
          End If
@@ -358,8 +360,10 @@ Public Class MainForm
             gcodesrc = rotateGCode(readGCode(filename), total_sz.xmin + total_sz.xmax)
             If rdRPrefix.Checked = True Then
                filename = filename.Replace(System.IO.Path.GetFileName(filename), txRPrefix.Text & System.IO.Path.GetFileName(filename))
-               lstHidden.Items.Add(filename)
-               lstGcode.Items.Add(System.IO.Path.GetFileName(filename))
+               If lstHidden.Items.Contains(filename) = False Then
+                  lstHidden.Items.Add(filename)
+                  lstGcode.Items.Add(System.IO.Path.GetFileName(filename))
+               End If
             End If
             writeGCode(filename, gcodesrc)
          End If
@@ -398,7 +402,7 @@ Public Class MainForm
    Private Sub LstGcodeDnD(sender As Object, e As DragEventArgs) 
       Dim filepath As String() = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
       For Each F As String In filepath
-         If lstHidden.Items.Contains(F) = False Then
+         If System.IO.File.Exists(F) = True AndAlso lstHidden.Items.Contains(F) = False Then
             lstHidden.Items.Add(F)
             lstGcode.Items.Add(System.IO.Path.GetFileName(F))
          End If
