@@ -183,17 +183,17 @@ Public Class MainForm
          ' Blank sources are skipped before cnt is counted, so the empty first element from
          ' BtnJoinClick never becomes the header source.
          If gc.Trim() = "" Then Continue For
-         For Each whateven As String In gc.Split(New String() {(Chr(13) & Chr(10))}, StringSplitOptions.None)
+         For Each line As String In gc.Split(New String() {(Chr(13) & Chr(10))}, StringSplitOptions.None)
             ' The first non-blank source is copied whole except lines that are exactly M05.
             ' Every later source adds only lines starting with an uppercase G whose number is
             ' below 4.
-            If cnt = 0 AndAlso whateven.Trim() <> "M05" Then
-               sb.Append(whateven & (Chr(13) & Chr(10)))
+            If cnt = 0 AndAlso line.Trim() <> "M05" Then
+               sb.Append(line & (Chr(13) & Chr(10)))
             Else
-               If whateven.Trim <> "" AndAlso (whateven.Trim.Substring(0, 1) = "G") Then
-                  m = rx.Match(whateven)
+               If line.Trim <> "" AndAlso (line.Trim.Substring(0, 1) = "G") Then
+                  m = rx.Match(line)
                   If (Convert.ToInt32(m.Value.Replace("G", "")) < 4) Then
-                     sb.Append(whateven & (Chr(13) & Chr(10)))
+                     sb.Append(line & (Chr(13) & Chr(10)))
                   End If
                End If
             End If
