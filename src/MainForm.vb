@@ -122,7 +122,7 @@ Public Class MainForm
       Dim tmpline As String
       ' Only CRLF separates lines. Every piece, including the empty one after a final CRLF, is
       ' written back followed by CRLF.
-      For Each gc As String In gcodesrc.Split(New String() {(Chr(13) & Chr(10))}, StringSplitOptions.None)
+      For Each gc As String In gcodesrc.Split(New String() {vbCrLf}, StringSplitOptions.None)
          tmpline = gc
          matchmoveX = rxX.Matches(gc)
          ' Words are rewritten from the last to the first at their own index, so X1 leaves
@@ -136,7 +136,7 @@ Public Class MainForm
             tmpAxis = Convert.ToDouble(found.Groups(1).Value)
             tmpline = tmpline.Remove(found.Index, found.Length).Insert(found.Index, "Y" & (tmpAxis + yy).ToString("0.0000"))
          Next
-         sb.Append(tmpline & (Chr(13) & Chr(10)))
+         sb.Append(tmpline & vbCrLf)
       Next
       Return sb.ToString()
    End Function
@@ -153,7 +153,7 @@ Public Class MainForm
       Dim tmpAxis As Double
       Dim sb As StringBuilder = New StringBuilder
       Dim tmpline As String
-      For Each gc As String In gcodesrc.Split(New String() {(Chr(13) & Chr(10))}, StringSplitOptions.None)
+      For Each gc As String In gcodesrc.Split(New String() {vbCrLf}, StringSplitOptions.None)
          tmpline = gc
          matchmoveX = rxX.Matches(gc)
          For Each found As Match In matchmoveX.Cast(Of Match)().Reverse()
@@ -169,7 +169,7 @@ Public Class MainForm
             tmpAxis = Convert.ToDouble(found.Groups(1).Value)
             tmpline = tmpline.Remove(found.Index, found.Length).Insert(found.Index, "X" & tmpAxis.ToString("0.0000"))
          Next
-         sb.Append(tmpline.Replace("WWW", "Y") & (Chr(13) & Chr(10)))
+         sb.Append(tmpline.Replace("WWW", "Y") & vbCrLf)
       Next
       Return sb.ToString()
    End Function
@@ -183,17 +183,17 @@ Public Class MainForm
          ' Blank sources are skipped before cnt is counted, so the empty first element from
          ' BtnJoinClick never becomes the header source.
          If gc.Trim() = "" Then Continue For
-         For Each line As String In gc.Split(New String() {(Chr(13) & Chr(10))}, StringSplitOptions.None)
+         For Each line As String In gc.Split(New String() {vbCrLf}, StringSplitOptions.None)
             ' The first non-blank source is copied whole except lines that are exactly M05.
             ' Every later source adds only lines starting with an uppercase G whose number is
             ' below 4.
             If cnt = 0 AndAlso line.Trim() <> "M05" Then
-               sb.Append(line & (Chr(13) & Chr(10)))
+               sb.Append(line & vbCrLf)
             Else
                If line.Trim <> "" AndAlso (line.Trim.Substring(0, 1) = "G") Then
                   m = rx.Match(line)
                   If (Convert.ToInt32(m.Value.Replace("G", "")) < 4) Then
-                     sb.Append(line & (Chr(13) & Chr(10)))
+                     sb.Append(line & vbCrLf)
                   End If
                End If
             End If
@@ -202,7 +202,7 @@ Public Class MainForm
       Next
       ' Exactly one M05 closes the output. When the result is joined again, as in BtnTileClick,
       ' the header source drops this M05 and a fresh one is appended.
-      sb.Append("M05" & Chr(13) & Chr(10))
+      sb.Append("M05" & vbCrLf)
       Return sb.ToString()
    End Function
 
