@@ -17,11 +17,11 @@ Public Class MainForm
       Public xmax As Double
       Public ymin As Double
       Public ymax As Double
-      Public Sub New(p1 As Double, p2 As Double, p3 As Double, p4 As Double)
-         xmin = p1
-         xmax = p2
-         ymin = p3
-         ymax = p4
+      Public Sub New(xmin As Double, xmax As Double, ymin As Double, ymax As Double)
+         Me.xmin = xmin
+         Me.xmax = xmax
+         Me.ymin = ymin
+         Me.ymax = ymax
       End Sub
    End Structure
 
