@@ -444,8 +444,8 @@ Partial Class MainForm
          Me.lstGcode.Size = New System.Drawing.Size(156, 172)
          Me.lstGcode.TabIndex = 10
          AddHandler Me.lstGcode.SelectedIndexChanged, AddressOf Me.LstGcodeSelectedIndexChanged
-         AddHandler Me.lstGcode.DragDrop, AddressOf Me.LstGcodeDnD
-         AddHandler Me.lstGcode.DragEnter, AddressOf Me.LstGcodeDE
+         AddHandler Me.lstGcode.DragDrop, AddressOf Me.LstGcodeDragDrop
+         AddHandler Me.lstGcode.DragEnter, AddressOf Me.LstGcodeDragEnter
          '
          'pictureBox1
          '

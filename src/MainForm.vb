@@ -399,7 +399,7 @@ Public Class MainForm
       End If
    End Sub
 
-   Private Sub LstGcodeDnD(sender As Object, e As DragEventArgs) 
+   Private Sub LstGcodeDragDrop(sender As Object, e As DragEventArgs) 
       Dim filepath As String() = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
       For Each F As String In filepath
          If System.IO.File.Exists(F) = True AndAlso lstHidden.Items.Contains(F) = False Then
@@ -410,7 +410,7 @@ Public Class MainForm
       btnRemove.Enabled = True
    End Sub
 
-   Private Sub LstGcodeDE(sender As Object, e As DragEventArgs)
+   Private Sub LstGcodeDragEnter(sender As Object, e As DragEventArgs)
       If e.Data.GetDataPresent(DataFormats.FileDrop) = True Then
          e.Effect = DragDropEffects.Copy
       Else
