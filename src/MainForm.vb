@@ -212,12 +212,12 @@ Public Class MainForm
       openFileDialog.FilterIndex = 1
       openFileDialog.Multiselect = True
       openFileDialog.ShowDialog()
-      For Each filen As String In openFileDialog.FileNames
+      For Each filename As String In openFileDialog.FileNames
          ' Entries are keyed by full path, so a file is listed only once, while same-named
          ' files in other folders are still added.
-         If System.IO.File.Exists(filen) = True AndAlso lstHidden.Items.Contains(filen) = False Then
-            lstHidden.Items.Add(filen)
-            lstGcode.Items.Add(System.IO.Path.GetFileName(filen))
+         If System.IO.File.Exists(filename) = True AndAlso lstHidden.Items.Contains(filename) = False Then
+            lstHidden.Items.Add(filename)
+            lstGcode.Items.Add(System.IO.Path.GetFileName(filename))
             If lstGcode.Items.Count > 0 Then
                btnRemove.Enabled = True
             End If
@@ -400,11 +400,11 @@ Public Class MainForm
    End Sub
 
    Private Sub LstGcodeDragDrop(sender As Object, e As DragEventArgs) 
-      Dim filepath As String() = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
-      For Each F As String In filepath
-         If System.IO.File.Exists(F) = True AndAlso lstHidden.Items.Contains(F) = False Then
-            lstHidden.Items.Add(F)
-            lstGcode.Items.Add(System.IO.Path.GetFileName(F))
+      Dim filepaths As String() = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
+      For Each filepath As String In filepaths
+         If System.IO.File.Exists(filepath) = True AndAlso lstHidden.Items.Contains(filepath) = False Then
+            lstHidden.Items.Add(filepath)
+            lstGcode.Items.Add(System.IO.Path.GetFileName(filepath))
          End If
       Next
       btnRemove.Enabled = True
